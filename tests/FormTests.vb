@@ -12,6 +12,48 @@ Public Class FormTests
         Return form
     End Function
 
+    ' A new temp folder that stands for drive C: for the OLE DB stand-in.
+    Private Function NewDrive() As String
+        Dim folder As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Directory.CreateDirectory(Path.Combine(folder, "dados"))
+        Environment.SetEnvironmentVariable("JET_DRIVE_FOLDER", folder)
+        Return folder
+    End Function
+
+    ' Makes C:\dados\NorthWind.mdb from the shipped script, then runs sql on it with @id bound to id.
+    Private Sub MakeDatabase(Optional sql As String = "", Optional id As String = Nothing)
+        Dim arquivo As String = Path.Combine(NewDrive(), "dados", "NorthWind.mdb")
+        Dim script As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "NorthWind.sql")
+        Using conexao As New SqliteConnection("Data Source=" & arquivo)
+            conexao.Open()
+            Using comando As New SqliteCommand(File.ReadAllText(script) & sql, conexao)
+                comando.Parameters.AddWithValue("@id", id)
+                comando.ExecuteNonQuery()
+            End Using
+        End Using
+    End Sub
+
+    ' Runs action; a timer closes the modal box it opens. Returns the box's caption, or Nothing.
+    Private Function BoxDuring(ByVal action As Action) As String
+        Dim caption As String = Nothing
+        Using timer As New Timer()
+            timer.Interval = 100
+            AddHandler timer.Tick,
+                Sub()
+                    For Each aberto As Form In Application.OpenForms
+                        If Not TypeOf aberto Is Form1 Then
+                            caption = aberto.Text
+                            aberto.Close()
+                            Exit For
+                        End If
+                    Next
+                End Sub
+            timer.Start()
+            action()
+        End Using
+        Return caption
+    End Function
+
     <Fact>
     Public Sub StartShowsTheFormWithItsControlsAndImages()
         Using form As Form1 = StartForm()
@@ -23,5 +65,44 @@ Public Class FormTests
             Assert.Equal("Carregar", form.btnCarregar.Text)
             Assert.Equal("Encerrar", form.btnEncerrar.Text)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub CarregarBuildsAContactNodePerCustomerWithItsPhone()
+        MakeDatabase()
+        Using form As Form1 = StartForm()
+            Assert.Null(BoxDuring(AddressOf form.btnCarregar.PerformClick))
+            Dim raiz As TreeNode = Assert.Single(form.tvDados.Nodes.Cast(Of TreeNode)())
+            Assert.Equal("Agenda Telefones", raiz.Text)
+            Assert.Equal(0, raiz.ImageIndex)
+            ' Ordered by ContactName without regard to case, as Jet orders it.
+            Assert.Equal({"Ana Souza", "Beatriz Lopes", "carlos Mendes", "Joana Ribeiro",
+                          "Marcos Farias", "Rui Almeida"},
+                         raiz.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))
+            Assert.Equal({"(11) 3061-2200", "21 342 9900", "(21) 2543-7788", "(81) 3224-1100",
+                          "(51) 3221-5566", "22 208 4411"},
+                         raiz.Nodes.Cast(Of TreeNode)().Select(Function(n) Assert.Single(n.Nodes.Cast(Of TreeNode)()).Text))
+            Assert.All(raiz.Nodes.Cast(Of TreeNode)(), Sub(n) Assert.Equal(1, n.ImageIndex))
+            Assert.Equal(3, raiz.Nodes(0).Nodes(0).ImageIndex)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CarregarOnAnEmptyTableSaysSoAndBuildsNoTree()
+        MakeDatabase("DELETE FROM Customers;")
+        Using form As Form1 = StartForm()
+            Assert.Equal("Sem dados", BoxDuring(AddressOf form.btnCarregar.PerformClick))
+            Assert.Empty(form.tvDados.Nodes)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub CarregarOnAMissingDatabaseShowsTheError()
+        Dim drive As String = NewDrive()
+        Using form As Form1 = StartForm()
+            Assert.Equal("Erro", BoxDuring(AddressOf form.btnCarregar.PerformClick))
+            Assert.Empty(form.tvDados.Nodes)
+        End Using
+        Assert.Empty(Directory.GetFiles(Path.Combine(drive, "dados")))
     End Sub
 End Class
