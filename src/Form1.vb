@@ -136,6 +136,11 @@ Public Class Form1
         End Try
     End Sub
 
+    Private Sub btnEncerrar_Click(ByVal sender As System.Object, _
+            ByVal e As System.EventArgs) Handles btnEncerrar.Click
+        Me.Close()
+    End Sub
+
     Private Sub tvData_AfterSelect(ByVal sender As System.Object, _
             ByVal e As System.Windows.Forms.TreeViewEventArgs) _
             Handles tvDados.AfterSelect
@@ -144,9 +149,9 @@ Public Class Form1
             ' nothing.
             If e.Node.Level = 1 Then
                 e.Node.Expand()
-                ' The sort key is a contact node's Tag, "ContactName", so the view is searched on
-                ' the same column whose text each contact node shows.
-                ExibeRegistros(CStr(tvDados.Nodes(0).Nodes(1).Tag), e.Node.Text)
+                ' The sort key is the selected contact node's own Tag, "ContactName", so the view is
+                ' searched on the same column whose text each contact node shows.
+                ExibeRegistros(CStr(e.Node.Tag), e.Node.Text)
             End If
         Catch
             Throw

@@ -105,4 +105,64 @@ Public Class FormTests
         End Using
         Assert.Empty(Directory.GetFiles(Path.Combine(drive, "dados")))
     End Sub
+
+    Private Function Detalhes(ByVal form As Form1) As String()
+        Return {form.txtEmpresa.Text, form.txtEndereco.Text, form.txtCidade.Text, form.txtPais.Text}
+    End Function
+
+    <Fact>
+    Public Sub SelectingAContactShowsItsOwnDetails()
+        MakeDatabase()
+        Using form As Form1 = StartForm()
+            form.btnCarregar.PerformClick()
+            Dim contatos As TreeNodeCollection = form.tvDados.Nodes(0).Nodes
+            Assert.Null(BoxDuring(Sub() form.tvDados.SelectedNode = contatos(3)))
+            Assert.True(contatos(3).IsExpanded)
+            Assert.Equal({"Padaria Estrela", "Rua das Flores 12", "Recife", "Brasil"}, Detalhes(form))
+            Assert.Null(BoxDuring(Sub() form.tvDados.SelectedNode = contatos(5)))
+            Assert.Equal({"Vinhos do Douro", "Rua do Infante 8", "Porto", "Portugal"}, Detalhes(form))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SelectingTheRootOrAPhoneShowsNothing()
+        MakeDatabase()
+        Using form As Form1 = StartForm()
+            form.btnCarregar.PerformClick()
+            form.tvDados.SelectedNode = form.tvDados.Nodes(0)
+            form.tvDados.SelectedNode = form.tvDados.Nodes(0).Nodes(2).Nodes(0)
+            Assert.Equal({"", "", "", ""}, Detalhes(form))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SelectingTheOnlyContactShowsItsDetails()
+        MakeDatabase("DELETE FROM Customers WHERE CustomerID <> @id;", "MERCA")
+        Using form As Form1 = StartForm()
+            form.btnCarregar.PerformClick()
+            Assert.Null(BoxDuring(Sub() form.tvDados.SelectedNode = form.tvDados.Nodes(0).Nodes(0)))
+            Assert.Equal({"Mercado Central", "Rua Augusta 1500", "São Paulo", "Brasil"}, Detalhes(form))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ThePicturesExpandAndCollapseTheWholeTree()
+        MakeDatabase()
+        Using form As Form1 = StartForm()
+            form.btnCarregar.PerformClick()
+            Dim clique As MethodInfo = GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic)
+            Dim nos As TreeNode() = form.tvDados.Nodes(0).Nodes.Cast(Of TreeNode)().Concat({form.tvDados.Nodes(0)}).ToArray()
+            clique.Invoke(form.picExpande, {EventArgs.Empty})
+            Assert.All(nos, Sub(n) Assert.True(n.IsExpanded))
+            clique.Invoke(form.picRetrai, {EventArgs.Empty})
+            Assert.All(nos, Sub(n) Assert.False(n.IsExpanded))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EncerrarClosesTheForm()
+        Dim form As Form1 = StartForm()
+        form.btnEncerrar.PerformClick()
+        Assert.True(form.IsDisposed)
+    End Sub
 End Class
