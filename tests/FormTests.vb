@@ -54,6 +54,15 @@ Public Class FormTests
         Return caption
     End Function
 
+    ' Presses Carregar, which must open no box.
+    Private Sub Carregar(ByVal form As Form1)
+        Assert.Null(BoxDuring(AddressOf form.btnCarregar.PerformClick))
+    End Sub
+
+    Private Function Detalhes(ByVal form As Form1) As String()
+        Return {form.txtEmpresa.Text, form.txtEndereco.Text, form.txtCidade.Text, form.txtPais.Text}
+    End Function
+
     <Fact>
     Public Sub StartShowsTheFormWithItsControlsAndImages()
         Using form As Form1 = StartForm()
@@ -71,7 +80,7 @@ Public Class FormTests
     Public Sub CarregarBuildsAContactNodePerCustomerWithItsPhone()
         MakeDatabase()
         Using form As Form1 = StartForm()
-            Assert.Null(BoxDuring(AddressOf form.btnCarregar.PerformClick))
+            Carregar(form)
             Dim raiz As TreeNode = Assert.Single(form.tvDados.Nodes.Cast(Of TreeNode)())
             Assert.Equal("Agenda Telefones", raiz.Text)
             Assert.Equal(0, raiz.ImageIndex)
@@ -106,15 +115,11 @@ Public Class FormTests
         Assert.Empty(Directory.GetFiles(Path.Combine(drive, "dados")))
     End Sub
 
-    Private Function Detalhes(ByVal form As Form1) As String()
-        Return {form.txtEmpresa.Text, form.txtEndereco.Text, form.txtCidade.Text, form.txtPais.Text}
-    End Function
-
     <Fact>
     Public Sub SelectingAContactShowsItsOwnDetails()
         MakeDatabase()
         Using form As Form1 = StartForm()
-            form.btnCarregar.PerformClick()
+            Carregar(form)
             Dim contatos As TreeNodeCollection = form.tvDados.Nodes(0).Nodes
             Assert.Null(BoxDuring(Sub() form.tvDados.SelectedNode = contatos(3)))
             Assert.True(contatos(3).IsExpanded)
@@ -128,9 +133,9 @@ Public Class FormTests
     Public Sub SelectingTheRootOrAPhoneShowsNothing()
         MakeDatabase()
         Using form As Form1 = StartForm()
-            form.btnCarregar.PerformClick()
-            form.tvDados.SelectedNode = form.tvDados.Nodes(0)
-            form.tvDados.SelectedNode = form.tvDados.Nodes(0).Nodes(2).Nodes(0)
+            Carregar(form)
+            Assert.Null(BoxDuring(Sub() form.tvDados.SelectedNode = form.tvDados.Nodes(0)))
+            Assert.Null(BoxDuring(Sub() form.tvDados.SelectedNode = form.tvDados.Nodes(0).Nodes(2).Nodes(0)))
             Assert.Equal({"", "", "", ""}, Detalhes(form))
         End Using
     End Sub
@@ -139,7 +144,7 @@ Public Class FormTests
     Public Sub SelectingTheOnlyContactShowsItsDetails()
         MakeDatabase("DELETE FROM Customers WHERE CustomerID <> @id;", "MERCA")
         Using form As Form1 = StartForm()
-            form.btnCarregar.PerformClick()
+            Carregar(form)
             Assert.Null(BoxDuring(Sub() form.tvDados.SelectedNode = form.tvDados.Nodes(0).Nodes(0)))
             Assert.Equal({"Mercado Central", "Rua Augusta 1500", "São Paulo", "Brasil"}, Detalhes(form))
         End Using
@@ -149,7 +154,7 @@ Public Class FormTests
     Public Sub ThePicturesExpandAndCollapseTheWholeTree()
         MakeDatabase()
         Using form As Form1 = StartForm()
-            form.btnCarregar.PerformClick()
+            Carregar(form)
             Dim clique As MethodInfo = GetType(Control).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic)
             Dim nos As TreeNode() = form.tvDados.Nodes(0).Nodes.Cast(Of TreeNode)().Concat({form.tvDados.Nodes(0)}).ToArray()
             clique.Invoke(form.picExpande, {EventArgs.Empty})
