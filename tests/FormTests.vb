@@ -84,14 +84,15 @@ Public Class FormTests
             Dim raiz As TreeNode = Assert.Single(form.tvDados.Nodes.Cast(Of TreeNode)())
             Assert.Equal("Agenda Telefones", raiz.Text)
             Assert.Equal(0, raiz.ImageIndex)
+            Dim contatos As TreeNode() = raiz.Nodes.Cast(Of TreeNode)().ToArray()
             ' Ordered by ContactName without regard to case, as Jet orders it.
             Assert.Equal({"Ana Souza", "Beatriz Lopes", "carlos Mendes", "Joana Ribeiro",
                           "Marcos Farias", "Rui Almeida"},
-                         raiz.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))
+                         contatos.Select(Function(n) n.Text))
             Assert.Equal({"(11) 3061-2200", "21 342 9900", "(21) 2543-7788", "(81) 3224-1100",
                           "(51) 3221-5566", "22 208 4411"},
-                         raiz.Nodes.Cast(Of TreeNode)().Select(Function(n) Assert.Single(n.Nodes.Cast(Of TreeNode)()).Text))
-            Assert.All(raiz.Nodes.Cast(Of TreeNode)(), Sub(n) Assert.Equal(1, n.ImageIndex))
+                         contatos.Select(Function(n) Assert.Single(n.Nodes.Cast(Of TreeNode)()).Text))
+            Assert.All(contatos, Sub(n) Assert.Equal(1, n.ImageIndex))
             Assert.Equal(3, raiz.Nodes(0).Nodes(0).ImageIndex)
         End Using
     End Sub
