@@ -19,6 +19,8 @@ Public Class Form1
         _adataBD = New OleDbDataAdapter
 
         datSet = New DataSet()
+        ' A new load replaces the whole tree, so nodes from an earlier load are not kept.
+        tvDados.Nodes.Clear()
         Try
             tabelaBD = "Customers"
             Dim _strSQL As String = "SELECT * FROM " & tabelaBD & " ORDER BY " & _
@@ -108,18 +110,19 @@ Public Class Form1
         Try
             Dim _vw As New DataView(datSet.Tables(tabelaBD))
             _vw.Sort = Ordem
-            ' Find gives a position in the sorted view, and it is used below as a row index in the
-            ' table. The two agree because the fill was already ordered by ContactName. With no
-            ' match Find returns -1, and the row lookup throws into the Catch.
+            ' Find gives a position in the sorted view, so the row is read through the view; the
+            ' table's own order can differ from the view's. With no match Find returns -1, and the
+            ' row lookup throws into the Catch.
             Dim numeroRegistro As Integer = _vw.Find(criterio)
-            BindingContext(datSet, tabelaBD).Position = numeroRegistro
-            txtEmpresa.Text = datSet.Tables(tabelaBD).Rows(numeroRegistro). _
+            BindingContext(datSet, tabelaBD).Position = datSet.Tables(tabelaBD).Rows. _
+                    IndexOf(_vw(numeroRegistro).Row)
+            txtEmpresa.Text = _vw(numeroRegistro).Row. _
                     ItemArray(1).ToString
-            txtEndereco.Text = datSet.Tables(tabelaBD).Rows(numeroRegistro). _
+            txtEndereco.Text = _vw(numeroRegistro).Row. _
                     ItemArray(4).ToString
-            txtCidade.Text = datSet.Tables(tabelaBD).Rows(numeroRegistro). _
+            txtCidade.Text = _vw(numeroRegistro).Row. _
                     ItemArray(5).ToString
-            txtPais.Text = datSet.Tables(tabelaBD).Rows(numeroRegistro). _
+            txtPais.Text = _vw(numeroRegistro).Row. _
                     ItemArray(8).ToString
         Catch ex As Exception
             MessageBox.Show(ex.ToString, "Erro", MessageBoxButtons.OK, _

@@ -81,6 +81,8 @@ Public Class FormTests
         MakeDatabase()
         Using form As Form1 = StartForm()
             Carregar(form)
+            ' A second press rebuilds the same tree instead of adding to the first one.
+            Carregar(form)
             Dim raiz As TreeNode = Assert.Single(form.tvDados.Nodes.Cast(Of TreeNode)())
             Assert.Equal("Agenda Telefones", raiz.Text)
             Assert.Equal(0, raiz.ImageIndex)
