@@ -144,7 +144,7 @@ Public Class Form1
         Me.Close()
     End Sub
 
-    Private Sub tvData_AfterSelect(ByVal sender As System.Object, _
+    Private Sub tvDados_AfterSelect(ByVal sender As System.Object, _
             ByVal e As System.Windows.Forms.TreeViewEventArgs) _
             Handles tvDados.AfterSelect
         Try
